@@ -8,7 +8,7 @@ Public Class frmKOCES
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim ITIntINIfile As String = txtpath.Text + "\ITintVAN.ini"
-        Dim cltINIfile As String = Application.StartupPath + "\Suclient.ini"
+        Dim cltINIfile As String = BasePath & "\SuClient.ini"
 
         Dim stSaupNo As String
         ' The first two characters of the business combo text are the key passed to WKSREC, so

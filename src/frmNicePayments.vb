@@ -580,8 +580,10 @@ Public Class frmNicePayments
 
         ' ConnectType must be exactly "1" to select the socket entry point.
         If NP.ConnectType = "1" Then
+            FN_TPAYPOS_WINSOCK_SET(NP.IP, Val(NP.Port))
             retval = FN_TPAYPOS_AUTH_SOCKET(jobType, detailType, request, request.Length, response)
         Else
+            FN_TPAYPOS_SERIAL_SET(Val(NP.SerialPort), Val(NP.Baurate), 0)
             retval = FN_TPAYPOS_AUTH_SERIAL(jobType, detailType, request, request.Length, response)
         End If
 

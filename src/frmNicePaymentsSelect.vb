@@ -39,7 +39,7 @@ Public Class frmNicePaymentsSelect
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
 
         If chkHalbu.Checked Then
-            If cmbHalbu.SelectedItem <> "" Then
+            If cmbHalbu.SelectedItem IsNot Nothing Then
                 ' Sends a two-digit month count, e.g. item 3 becomes "03" and 12 stays "12".
                 HalBu = Format(Val(cmbHalbu.SelectedItem), "00")
             End If
