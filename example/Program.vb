@@ -31,7 +31,7 @@ Module Program
                     Return 0
                 End If
             Case "pay"
-                If args.Length >= 4 AndAlso "1234".Contains(args(1)) AndAlso args(1).Length = 1 Then
+                If args.Length >= 4 AndAlso {"1", "2", "3", "4"}.Contains(args(1)) Then
                     Console.WriteLine(Pay(args))
                     Return 0
                 End If
