@@ -74,7 +74,11 @@ Namespace Global.pelnodexModCommon
         ''' The business whose two-digit code is given; an unknown code gives empty values.
         ''' </summary>
         Public Function WKSREC(code As String) As SaupRecord
-            Dim fields = Split(IniFile_Read(SettingsFile, "Saup", code), ",", 2)
+            Return SaupOf(IniFile_Read(SettingsFile, "Saup", code))
+        End Function
+
+        Private Function SaupOf(value As String) As SaupRecord
+            Dim fields = Split(value, ",", 2)
             Dim rec As SaupRecord
             rec.SaupNo = fields(0).Trim()
             rec.SaupName = If(fields.Length > 1, fields(1).Trim(), "")
@@ -93,9 +97,9 @@ Namespace Global.pelnodexModCommon
             End If
             For i = at + 1 To lines.Count - 1
                 If IsSection(lines(i)) Then Exit For
-                If lines(i).Contains("=") Then
-                    Dim code = Strings.Left(lines(i), lines(i).IndexOf("="c)).Trim()
-                    combo.Items.Add(code & " " & WKSREC(code).SaupName)
+                Dim eq = lines(i).IndexOf("="c)
+                If eq > 0 Then
+                    combo.Items.Add(lines(i).Substring(0, eq).Trim() & " " & SaupOf(lines(i).Substring(eq + 1)).SaupName)
                 End If
             Next
             If combo.Items.Count > 0 Then
