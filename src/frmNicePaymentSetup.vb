@@ -58,7 +58,7 @@ Public Class frmNicePaymentSetup
 
             FileSave(ssFile)
         Catch ex As Exception
-
+            Msg(ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error, "")
         End Try
     End Sub
 
@@ -68,8 +68,7 @@ Public Class frmNicePaymentSetup
         ' SelectedItem is Nothing when nothing is chosen, and VB treats Nothing = "" as True, so
         ' an unselected combo counts as missing below.
         info.Saup = cmbSaup.SelectedItem
-        ' If all four boxes are empty this gives "...", which is not "" and so passes the required
-        ' check.
+        ' If all four boxes are empty this gives "...", which the required check counts as missing.
         info.IP = txtIp1.Text + "." + txtIp2.Text + "." + txtIp3.Text + "." + txtIp4.Text
         info.PORT = txtPort.Text
         info.SerialPort = txtSerialPort.Text
@@ -92,7 +91,7 @@ Public Class frmNicePaymentSetup
         ' Only these six fields are required. The Return comes before any IniFile_Write, so a
         ' rejected save changes no key.
         If info.Saup = "" Or
-            info.IP = "" Or
+            info.IP = "..." Or
             info.PORT = "" Or
             info.SerialPort = "" Or
             info.Baurate = "" Or

@@ -19,7 +19,7 @@ Public Class frmNicePayments
     ''' Declare defaults to ANSI strings. The DLL path is passed as ANSI, and GetProcAddress only
     ''' accepts ANSI export names.
     ''' </summary>
-    Private Declare Function LoadLibrary Lib "kernel32.dll" Alias "LoadLibrary" (ByVal librayName As String) As Int32
+    Private Declare Function LoadLibrary Lib "kernel32.dll" Alias "LoadLibraryA" (ByVal librayName As String) As Int32
     Private Declare Function GetProcAddress Lib "kernel32.dll" (ByVal hwnd As Int32, ByVal procedureName As String) As IntPtr
     Private Declare Function FreeLibrary Lib "kernel32.dll" (ByVal hModule As Integer) As Boolean
 
@@ -400,18 +400,19 @@ Public Class frmNicePayments
             NP.BarCodeType = desStr
 
             strTemp = ""
+            ' Empty extra info stays "", so MakeTypeAuth sends its full blank field.
             strTemp = Me.IniFileReadTxt("Buga1")
-            desStr = If(strTemp = "", " ", strTemp)
+            desStr = strTemp
             NP.AddInfo1 = desStr
 
             strTemp = ""
             strTemp = Me.IniFileReadTxt("Buga2")
-            desStr = If(strTemp = "", " ", strTemp)
+            desStr = strTemp
             NP.AddInfo2 = desStr
 
             strTemp = ""
             strTemp = Me.IniFileReadTxt("Buga3")
-            desStr = If(strTemp = "", " ", strTemp)
+            desStr = strTemp
             NP.Addinfo3 = desStr
 
 

@@ -195,7 +195,7 @@ Module modFDIK
     ''' start of that array. The array must hold the whole payload, up to 2294 bytes for signature
     ''' data per the record notes.
     ''' </summary>
-    Declare Function FDIK_SendRequest Lib "fdikpos34.dll" (ByRef SendData As Byte, ByVal iSendSize As Integer, ByVal RecvData As String, ByVal hwnd As Long) As Integer
+    Declare Function FDIK_SendRequest Lib "fdikpos34.dll" (ByRef SendData As Byte, ByVal iSendSize As Integer, ByVal RecvData As String, ByVal hwnd As Integer) As Integer
     ''' <summary>
     ''' Declarations here come from three DLLs: fdikpos34, fdikpos42 and fdikpos43. Declare binds on
     ''' first call, so a missing DLL or entry point fails only when that function is first used.

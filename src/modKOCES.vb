@@ -78,8 +78,8 @@ Module modKOCES
 
 #Region " ▶ Api 선언"
 ' ===========================================================================================================
-Declare Function CallWindowProc Lib "user32" Alias "CallWindowProcA" (ByVal lpPrevWndFunc As Long, ByVal hwnd As Long, ByVal Msg As Long, ByVal wParam As Long, lParam As WINDOWPOS) As Long
-Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Long, ByVal nIndex As Long, ByVal dwNewLong As Long) As Long
+Declare Function CallWindowProc Lib "user32" Alias "CallWindowProcA" (ByVal lpPrevWndFunc As Integer, ByVal hwnd As Integer, ByVal Msg As Integer, ByVal wParam As Integer, lParam As WINDOWPOS) As Integer
+Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
 ' ===========================================================================================================
 Declare Sub CreditSetServer Lib "AuthComm.dll" Alias "SetServerA" (ByRef strIP As String, ByVal nPort As Long)
 Declare Function SetCompCode Lib "AuthComm.dll" Alias "SetCompCodeA" (ByRef CompCode As String) As Long
@@ -369,13 +369,13 @@ Public Structure CashAppr
 End Structure
 
 Public Structure WINDOWPOS
-    Dim hwnd             As Long
-    Dim hWndInsertAfter  As Long
-    Dim X                As Long
-    Dim Y                As Long
-    Dim cx               As Long
-    Dim cy               As Long
-    Dim flags            As Long
+    Dim hwnd             As Integer
+    Dim hWndInsertAfter  As Integer
+    Dim X                As Integer
+    Dim Y                As Integer
+    Dim cx               As Integer
+    Dim cy               As Integer
+    Dim flags            As Integer
 End Structure
 
 Public Structure PGFAuthResAppr

@@ -1,5 +1,5 @@
 /*
- * Stand-in for the three kernel32.dll entries frmNicePayments declares (LoadLibrary,
+ * Stand-in for the three kernel32.dll entries frmNicePayments declares (LoadLibraryA,
  * GetProcAddress, FreeLibrary), over dlopen and dlsym. The path may use backslashes, as the code
  * builds it; a handle is a small number, since the code keeps handles in Int32.
  */
@@ -10,7 +10,7 @@
 #define MAX_MODULES 64
 static void *modules[MAX_MODULES];
 
-int LoadLibrary(const char *path)
+int LoadLibraryA(const char *path)
 {
     char *unix_path = strdup(path);
     for (char *p = unix_path; *p; p++)

@@ -45,6 +45,7 @@ Public Class PaymentTests
         Assert.Equal("000001364", Mid(request(3), 45, 9))
         Assert.Equal("03", Mid(request(3), 63, 2))
         Assert.Equal("C1234567   ", Mid(request(3), 130, 11))
+        Assert.Equal(337, Len(request(3)))
     End Sub
 
     <Fact>
@@ -72,6 +73,7 @@ Public Class PaymentTests
         Assert.Equal("5010", Mid(request(3), 1, 4))
         Assert.Equal("1" & "000010000" & "000000909", Mid(request(3), 17, 19))
         Assert.Equal("C1234567   " & "01012345678=".PadRight(20), Mid(request(3), 73, 31))
+        Assert.Equal(280, Len(request(3)))
     End Sub
 
     <Fact>
