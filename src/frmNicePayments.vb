@@ -20,7 +20,7 @@ Public Class frmNicePayments
     ''' accepts ANSI export names.
     ''' </summary>
     Private Declare Function LoadLibrary Lib "kernel32.dll" Alias "LoadLibraryA" (ByVal librayName As String) As Int32
-    Private Declare Function GetProcAddress Lib "kernel32.dll" (ByVal hwnd As Int32, ByVal procedureName As String) As IntPtr
+    Private Declare Function GetProcAddress Lib "kernel32.dll" (ByVal hModule As Int32, ByVal procedureName As String) As IntPtr
     Private Declare Function FreeLibrary Lib "kernel32.dll" (ByVal hModule As Integer) As Boolean
 
     ''' <summary>
@@ -60,8 +60,7 @@ Public Class frmNicePayments
     End Enum
 
     ''' <summary>
-    ''' These values are passed as DKind to MakeTypeAuth. NP_CardSet uses only 0 (CardAuth) and 3
-    ''' (CashAuth).
+    ''' These values are passed as DKind to MakeTypeAuth. NP_CardSet uses only CardAuth and CashAuth.
     ''' </summary>
     Public Enum DetailKind
 
@@ -466,18 +465,18 @@ Public Class frmNicePayments
         Select Case ProcessKind
             Case "1"
                 '후불식 카드 승인
-                input = MakeTypeAuth(0, Amount, nDuty, Halbu)
+                input = MakeTypeAuth(DetailKind.CardAuth, Amount, nDuty, Halbu)
             Case "2"
                 '후불식 카드 취소
-                input = MakeTypeAuth(0, Amount, nDuty, Halbu, True, "0", PrevAuthYmd, PrevAuthNum, PrevGoyuNum)
+                input = MakeTypeAuth(DetailKind.CardAuth, Amount, nDuty, Halbu, True, "0", PrevAuthYmd, PrevAuthNum, PrevGoyuNum)
 
             Case "3"
                 '현금영수증승인
-                input = MakeTypeAuth(3, Amount, nDuty, Halbu, , CashType, , , , SinbunNum)
+                input = MakeTypeAuth(DetailKind.CashAuth, Amount, nDuty, Halbu, , CashType, , , , SinbunNum)
 
             Case "4"
                 '현금영수증취소
-                input = MakeTypeAuth(3, Amount, nDuty, Halbu, True, CashType, PrevAuthYmd, PrevAuthNum, , SinbunNum)
+                input = MakeTypeAuth(DetailKind.CashAuth, Amount, nDuty, Halbu, True, CashType, PrevAuthYmd, PrevAuthNum, , SinbunNum)
 
         End Select
 
@@ -489,23 +488,22 @@ Public Class frmNicePayments
 
         If NP.PrintAuth = "1" Then
             ' 0-비출력, 1-출력
-            auth_Print = 1
+            auth_Print = AuthKind.Print
         Else
-            auth_Print = 0
+            auth_Print = AuthKind.NoPrint
         End If
 
         ' Cash receipts are always sent with printing off, whatever PrintStatus says.
         If ProcessKind = "3" Or ProcessKind = "4" Then
-            auth_Print = 0
+            auth_Print = AuthKind.NoPrint
         End If
 
-        ' The first argument is job kind 0 (JobKind.Auth). The second argument carries the print
-        ' flag (AuthKind), not a DetailKind value. The DLL writes its reply into OutputStr, which
-        ' must already be allocated.
-        resultvalue = request_FN_TPAYPOS_AUTH(0, auth_Print, input, OutputStr)
+        ' The second argument carries the print flag (AuthKind), not a DetailKind value. The DLL
+        ' writes its reply into OutputStr, which must already be allocated.
+        resultvalue = request_FN_TPAYPOS_AUTH(JobKind.Auth, auth_Print, input, OutputStr)
         resultString = System.Text.Encoding.GetEncoding(949).GetString(OutputStr)
 
-        If resultvalue = "1" Then
+        If resultvalue = DLLResult.Success Then
 
             Dim NPResult As NicePayment
             NPResult = New NicePayment
