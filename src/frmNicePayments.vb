@@ -338,7 +338,6 @@ Public Class frmNicePayments
 
         ' --SuClient.Ini에서 정보 읽기
         Dim strTemp As String
-        Dim desStr As String
         NP = New NicePayment
 
         If IsNPayment = True Then
@@ -346,82 +345,51 @@ Public Class frmNicePayments
             strTemp = Me.IniFileReadTxt("Saup")
             ' An empty INI value is stored as a single space rather than "". The PadRight calls
             ' below then send it as a blank field.
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.Saup = desStr
+            NP.Saup = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("Danmal_IP")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.IP = desStr
+            NP.IP = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("Danmal_PORT")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.Port = desStr
+            NP.Port = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("SerialPort")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.SerialPort = desStr
+            NP.SerialPort = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("Baurate")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.Baurate = desStr
+            NP.Baurate = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("TID")
             ' A configured TID gets a "C" prefix. An empty TID stays a single space, with no
             ' prefix.
-            desStr = If(strTemp = "", " ", "C" & strTemp)
-            NP.TID = desStr
+            NP.TID = If(strTemp = "", " ", "C" & strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("ConnectType")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.ConnectType = desStr
+            NP.ConnectType = If(strTemp = "", " ", strTemp)
 
             '사인패드 구분
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("SignGubun")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.SignGubun = desStr
+            NP.SignGubun = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("POSSerial")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.POSSerial = desStr
+            NP.POSSerial = If(strTemp = "", " ", strTemp)
 
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("BarCode")
-            desStr = If(strTemp = "", " ", strTemp)
-            NP.BarCodeType = desStr
+            NP.BarCodeType = If(strTemp = "", " ", strTemp)
 
-            strTemp = ""
             ' Empty extra info stays "", so MakeTypeAuth sends its full blank field.
-            strTemp = Me.IniFileReadTxt("Buga1")
-            desStr = strTemp
-            NP.AddInfo1 = desStr
+            NP.AddInfo1 = Me.IniFileReadTxt("Buga1")
 
-            strTemp = ""
-            strTemp = Me.IniFileReadTxt("Buga2")
-            desStr = strTemp
-            NP.AddInfo2 = desStr
+            NP.AddInfo2 = Me.IniFileReadTxt("Buga2")
 
-            strTemp = ""
-            strTemp = Me.IniFileReadTxt("Buga3")
-            desStr = strTemp
-            NP.Addinfo3 = desStr
+            NP.Addinfo3 = Me.IniFileReadTxt("Buga3")
 
 
-            strTemp = ""
             strTemp = Me.IniFileReadTxt("PrintStatus")
             ' A missing PrintStatus defaults to "1", which prints the receipt.
-            desStr = If(strTemp = "", "1", strTemp)
-            NP.PrintAuth = desStr
+            NP.PrintAuth = If(strTemp = "", "1", strTemp)
 
-            strTemp = ""
             ' This is a fixed value and is not read from the INI. It fills the 12-character POS
             ' terminal number field.
             NP.POSNumber = "POS140054360"
@@ -1313,14 +1281,12 @@ Public Class frmNicePayments
                     ' after the code.
                     If Amount < PaycoAmt & PaycoRecycle Or Amount - PaycoAmt - PaycoRecycle = 0 And nDuty > 0 Then
                         Msg("금액 설정 오류!", MessageBoxButtons.OK, MessageBoxIcon.Error, "")
-                        input = ""
                         input = NP.AuthType  ' 승인, 재요청, Reset
                     End If
 
                     ' payco 금액 12자리
                     If PaycoSumAmt > 999999999999 Then
                         Msg("거래 요청 가능 금액 초과!", MessageBoxButtons.OK, MessageBoxIcon.Error, "")
-                        input = ""
                         input = NP.AuthType  ' 승인, 재요청, Reset
                     End If
 
@@ -1411,9 +1377,7 @@ Public Class frmNicePayments
     ''' </summary>
     Private Function getPaycoAmount(amount As Long, Tax As Long, Service As Long) As Long
 
-        Dim sum As Long = amount + Tax + Service
-
-        Return sum
+        Return amount + Tax + Service
 
     End Function
 

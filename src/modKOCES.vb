@@ -146,7 +146,6 @@ Declare Function CancelCmd Lib "Term.dll" Alias "CancelCommand" () As Long
         ' that character from the result.
         On Error GoTo L0
 
-        Dim Rtn As String
         Dim Data As String
         Dim IRow As Integer
         Dim pos As Integer
@@ -155,7 +154,7 @@ Declare Function CancelCmd Lib "Term.dll" Alias "CancelCommand" () As Long
         ' "/" gives a Double, and storing it in an Integer rounds half to even: length 5 gives 2.5
         ' → 2 and the last digit is ignored, while length 7 gives 3.5 → 4 and the last step reads
         ' a single digit.
-        SLen = Len((str)) / 2
+        SLen = Len(str) / 2
 
         pos = 1
         For IRow = 1 To SLen
@@ -167,9 +166,7 @@ Declare Function CancelCmd Lib "Term.dll" Alias "CancelCommand" () As Long
         Next
 
         ' With empty input the loop never runs and Data is still Nothing, so Nothing is returned.
-        Rtn = Data
-
-        SetCommand = Rtn
+        SetCommand = Data
         Exit Function
 
 L0:
