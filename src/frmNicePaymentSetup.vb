@@ -29,11 +29,11 @@ Public Class frmNicePaymentSetup
     ''' FileSave then writes each value into it.
     ''' </summary>
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Dim ssFile = BasePath + "\SuClient.ini"
+        Dim iniFile = BasePath + "\SuClient.ini"
 
         Try
-            Dim sb As String
-            sb = "[NPCard]" + Environment.NewLine +
+            Dim blankSection As String
+            blankSection = "[NPCard]" + Environment.NewLine +
                   "Saup=" + Environment.NewLine +
                   "Danmal_IP=" + Environment.NewLine +
                   "Danmal_PORT=" + Environment.NewLine +
@@ -50,13 +50,13 @@ Public Class frmNicePaymentSetup
 
             ' This is a plain text search, so "[NPCard]" appearing anywhere in the file counts as
             ' the section being present.
-            If (Not (System.IO.File.ReadAllText(ssFile).Contains("[NPCard]"))) Then
-                Using writer As System.IO.StreamWriter = System.IO.File.AppendText(ssFile)
-                    writer.Write(sb)
+            If Not System.IO.File.ReadAllText(iniFile).Contains("[NPCard]") Then
+                Using writer As System.IO.StreamWriter = System.IO.File.AppendText(iniFile)
+                    writer.Write(blankSection)
                 End Using
             End If
 
-            FileSave(ssFile)
+            FileSave(iniFile)
         Catch ex As Exception
             Msg(ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error, "")
         End Try
@@ -164,7 +164,7 @@ Public Class frmNicePaymentSetup
         Dim info As New NP
 
         ' Without the section, every control stays blank and neither print option is checked.
-        If (Not (System.IO.File.ReadAllText(iniFile).Contains("[NPCard]"))) Then
+        If Not System.IO.File.ReadAllText(iniFile).Contains("[NPCard]") Then
 
             Return
 
